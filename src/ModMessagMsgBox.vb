@@ -15,8 +15,10 @@ Module ModMessagMsgBox
     Public Function MBox(ByVal TheText As String, ByVal Button1 As String, ByVal Button2 As String, ByVal Button3 As String, ByVal Kind As Integer, ByVal TheTitle As String) As Integer
         Dim Chosen As Integer = -1
         Dim Box As New Form With {.Text = TheTitle, .FormBorderStyle = FormBorderStyle.FixedDialog, .ControlBox = False, .ShowInTaskbar = False, .StartPosition = FormStartPosition.CenterScreen, .ClientSize = New Size(440, 170)}
+        ' The picture is drawn from a copy: under Mono the bitmap as read from the resources did not
+        ' show in this dialog.
         Dim Picture As New PictureBox With {.Location = New Point(12, 12), .SizeMode = PictureBoxSizeMode.AutoSize}
-        If Kind = 1 Then Picture.Image = My.Resources.MsgboxQuestion1 Else Picture.Image = My.Resources.MSGBInfo1
+        If Kind = 1 Then Picture.Image = New Bitmap(My.Resources.MsgboxQuestion1) Else Picture.Image = New Bitmap(My.Resources.MSGBInfo1)
         Box.Controls.Add(Picture)
         Box.Controls.Add(New Label With {.Text = TheText, .Location = New Point(72, 12), .Size = New Size(356, 105)})
         Dim Captions() As String = {Button1, Button2, Button3}

@@ -246,7 +246,6 @@ Public Class Table
             If Message = 0 Then
                 GameStarted = False
                 HandWon = True
-                DealCards()
             Else
                 Exit Sub
             End If
@@ -372,7 +371,6 @@ Public Class Table
                             Exit Sub
                         Else
                             FirstTime = False
-                            NumStock = NumStock - 1
                             LblCardsLeft.Text = "In Stock " & NumStock
                             TakeDeckCard(Players.South)
                             PlayerTurn = True
@@ -389,7 +387,6 @@ Public Class Table
                     End If
                 Else
                     If Cards(i).Position = Where.Deck Then
-                        NumStock = NumStock - 1
                         LblCardsLeft.Text = "In Stock " & NumStock
                         TakeDeckCard(Players.South)
                         TSLbl.Text = My.Settings.Sname & " either left click Knock button or discard a card with right click."
@@ -1467,7 +1464,7 @@ Public Class Table
                 Result = MBox("You knocked with Gin and score " & My.Settings.Nname & " 's deadwood which was " & DeadWoodCount(Players.North) & " plus 25 points for the Gin.", "O.K", "", "", 4, My.Settings.Sname & " wins hand " & RndNumber)
             End If
             If DeadWoodCount(Players.South) > 0 Then
-                If DeadWoodCount(Players.South) > DeadWoodCount(Players.North) Then
+                If DeadWoodCount(Players.South) > DeadWoodCount(Players.North) Or DeadWoodCount(Players.South) = DeadWoodCount(Players.North) Then
                     BoxScore(Players.North) = BoxScore(Players.North) + 25
                     Scores(Players.North) = Scores(Players.North) + (DeadWoodCount(Players.South) - DeadWoodCount(Players.North) + 25)
                     Rnd.Items.Add(RndNumber)
@@ -1523,6 +1520,7 @@ Public Class Table
                 End If
                 Me.Close()
                 Application.Exit()
+                Exit Sub
             End If
             If HandWon = True Then
                 Result = MBox(My.Settings.Sname & " hand is over but not the game.", "Deal Next Hand", "Exit", "", 1, "Play next hand or Exit")
@@ -1599,7 +1597,6 @@ Public Class Table
                 GetHandScores()
             Else
                 EndRoundMeldG()
-                GetHandScores()
             End If
             Exit Sub
         ElseIf Who = Players.North Then

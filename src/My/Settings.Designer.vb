@@ -14,6 +14,17 @@ Namespace My
             End Get
         End Property
 
+        ''' <summary>
+        ''' Under Mono a setting still at its default value is saved empty, and reads back empty after
+        ''' a restart; each setting is given its own value first, so that all of them are saved.
+        ''' </summary>
+        Public Overrides Sub Save()
+            For Each Setting As Global.System.Configuration.SettingsProperty In Me.Properties
+                Me(Setting.Name) = Me(Setting.Name)
+            Next
+            MyBase.Save()
+        End Sub
+
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("South")> _
         Public Property Sname() As String
             Get

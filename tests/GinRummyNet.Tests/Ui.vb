@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Threading
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -14,9 +11,21 @@ Friend Class Ui
     ''' <summary>Title and text of each dialog answered, in order.</summary>
     Public Shared Seen As New List(Of String)
 
-    Public Shared Sub Run(ByVal Steps As Action)
+    ''' <summary>
+    ''' Runs Steps with the players named South and North and, unless a test asks for them, animation
+    ''' and sound off; the settings are set back and saved afterwards.
+    ''' </summary>
+    Public Shared Sub Run(ByVal Steps As Action, Optional ByVal Quick As Boolean = True)
         Answers.Clear()
         Seen.Clear()
+        Dim Settings = Gin_Rummy_Net.My.Settings
+        Dim Kept() As Object = {Settings.Sname, Settings.Nname, Settings.AnimOn, Settings.SoundOn}
+        Settings.Sname = "South"
+        Settings.Nname = "North"
+        If Quick Then
+            Settings.AnimOn = False
+            Settings.SoundOn = False
+        End If
         Dim Failure As Exception = Nothing
         Dim Worker As New Thread(Sub()
                                      Dim Clicker As New Windows.Forms.Timer With {.Interval = 40}
@@ -34,7 +43,13 @@ Friend Class Ui
                                  End Sub)
         Worker.SetApartmentState(ApartmentState.STA)
         Worker.Start()
-        If Not Worker.Join(120000) Then Throw New TimeoutException("The test's steps did not end; open dialogs: " & String.Join(" | ", Seen))
+        Dim Ended = Worker.Join(120000)
+        Settings.Sname = Kept(0)
+        Settings.Nname = Kept(1)
+        Settings.AnimOn = Kept(2)
+        Settings.SoundOn = Kept(3)
+        Settings.Save()
+        If Not Ended Then Throw New TimeoutException("The test's steps did not end; open dialogs: " & String.Join(" | ", Seen))
         If Failure IsNot Nothing Then Throw New TargetInvocationException(Failure)
     End Sub
 
