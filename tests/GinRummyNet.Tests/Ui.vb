@@ -40,6 +40,7 @@ Friend Class Ui
                                      For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList()
                                          Open.Dispose()
                                      Next
+                                     Application.DoEvents()
                                  End Sub)
         Worker.SetApartmentState(ApartmentState.STA)
         Worker.Start()
@@ -62,7 +63,8 @@ Friend Class Ui
                 If TestStep Is Nothing And Btn Is Nothing Then Continue For
                 Answers.Remove(Wanted)
                 Seen.Add(Dialog.Text & ": " & String.Join(" ", Dialog.Controls.OfType(Of Label).Select(Function(l) l.Text)))
-                If TestStep IsNot Nothing Then TestStep(Dialog) Else Btn.PerformClick()
+                ' Answered once this tick is over, so that a dialog which the answer opens is answered too.
+                If TestStep IsNot Nothing Then Dialog.BeginInvoke(TestStep, Dialog) Else Dialog.BeginInvoke(New Action(AddressOf Btn.PerformClick))
                 Exit Sub
             Next
         Next
