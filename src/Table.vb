@@ -945,10 +945,8 @@ Public Class Table
     'Check for cards to meld in either Run or Set 
     Public Sub SortMelds(ByVal MeldsIndex As Integer)
         ' Draws meld MeldsIndex as a column under its label, each card 15 pixels below the last,
-        ' starting at y 136. TopCard becomes the lowest index in the meld. BottomCard becomes the
-        ' NumCards-th marked index, which is the highest when NumCards matches the marked cards.
-        ' For a run these are its lowest and highest ranks.
-        Dim CardNumCount As Integer
+        ' starting at y 136. TopCard becomes the lowest index in the meld and BottomCard the highest,
+        ' also after cards are laid off onto it. For a run these are its lowest and highest ranks.
         Dim TheFirstCard As Integer
         Dim XPos As Integer
         Dim YPos As Integer
@@ -976,13 +974,7 @@ Public Class Table
             End If
         Next
         For i = 1 To 52
-            If Cards(i).InMeldNum(MeldsIndex) = True Then
-                CardNumCount = CardNumCount + 1
-                If CardNumCount = Melds(MeldsIndex).NumCards Then
-                    Melds(MeldsIndex).BottomCard = i
-                    Exit For
-                End If
-            End If
+            If Cards(i).InMeldNum(MeldsIndex) = True Then Melds(MeldsIndex).BottomCard = i
         Next
         For i = 1 To 52
             If Cards(i).InMeldNum(MeldsIndex) = True Then

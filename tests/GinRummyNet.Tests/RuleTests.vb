@@ -119,4 +119,17 @@ Public Class RuleTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub CardsAreLaidOffAtBothEndsOfARun()
+        Ui.Run(Sub()
+                   Dim Game = Ui.NewTable()
+                   Game.NewGameToolStripMenuItem.PerformClick()
+                   ' North lays 5, 6, 7 of hearts; South's 4 and then 8 of hearts go onto them.
+                   Ui.Arrange(Game, {C(Suits.Hearts, 4), C(Suits.Hearts, 8), C(Suits.Spades, 13)}, {C(Suits.Hearts, 5), C(Suits.Hearts, 6), C(Suits.Hearts, 7), C(Suits.Clubs, 2)}, C(Suits.Spades, 1))
+                   Ui.Answers.AddRange({"Right", "O.K", "Exit"})
+                   Ui.CallPrivate(Game, "MakeMeldsG")
+                   Assert.Equal({C(Suits.Spades, 13)}, Ui.Held(Where.SouthPos))
+               End Sub)
+    End Sub
+
 End Class
