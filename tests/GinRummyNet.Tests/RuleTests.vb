@@ -9,13 +9,14 @@ Public Class RuleTests
     End Function
 
     ''' <summary>
-    ''' Deals, then leaves South and North one card each of the given deadwood (none for 0), marks
-    ''' the knocker and scores the hand.
+    ''' Deals, then leaves South and North one card each of the given deadwood (none for 0), gives
+    ''' the knocker its score so far, marks the knock and scores the hand.
     ''' </summary>
-    Private Shared Function Scored(ByVal Knocker As Players, ByVal NorthDead As Integer, ByVal SouthDead As Integer, ParamArray Answers() As String) As Table
+    Private Shared Function Scored(ByVal Knocker As Players, ByVal NorthDead As Integer, ByVal SouthDead As Integer, ByVal KnockerScore As Integer, ParamArray Answers() As String) As Table
         Dim Game = Ui.NewTable()
         Game.NewGameToolStripMenuItem.PerformClick()
         Ui.Arrange(Game, If(SouthDead > 0, {C(Suits.Diamonds, SouthDead)}, {}), If(NorthDead > 0, {C(Suits.Clubs, NorthDead)}, {}), C(Suits.Spades, 13))
+        CType(Ui.Field(Game, "Scores"), Integer())(Knocker) = KnockerScore
         CType(Ui.Field(Game, "Knocked"), Boolean())(Knocker) = True
         Ui.Answers.AddRange(Answers)
         Ui.CallPrivate(Game, "GetHandScores")
@@ -32,7 +33,7 @@ Public Class RuleTests
     Public Sub KnockGinAndUndercutScoreAsGetHandScoresStates(ByVal Knocker As Integer, ByVal NorthDead As Integer, ByVal SouthDead As Integer, ByVal NorthScore As Integer, ByVal SouthScore As Integer)
         Dim Scores() As Integer = Nothing, Boxes() As Integer = Nothing
         Ui.Run(Sub()
-                   Dim Game = Scored(Knocker, NorthDead, SouthDead, "O.K", "Deal Next Hand", "Not Wanted")
+                   Dim Game = Scored(Knocker, NorthDead, SouthDead, 0, "O.K", "Deal Next Hand", "Not Wanted")
                    Scores = Ui.Field(Game, "Scores")
                    Boxes = Ui.Field(Game, "BoxScore")
                    Assert.Equal("Round 2", Game.LblRndNum.Text)
@@ -46,13 +47,7 @@ Public Class RuleTests
         Dim Won = Gin_Rummy_Net.My.Settings.GWN
         Try
             Ui.Run(Sub()
-                       Dim Game = Ui.NewTable()
-                       Game.NewGameToolStripMenuItem.PerformClick()
-                       Ui.Arrange(Game, {C(Suits.Diamonds, 10)}, {C(Suits.Clubs, 3)}, C(Suits.Spades, 13))
-                       CType(Ui.Field(Game, "Scores"), Integer())(Players.North) = 95
-                       CType(Ui.Field(Game, "Knocked"), Boolean())(Players.North) = True
-                       Ui.Answers.AddRange({"O.K", "New Game", "Not Wanted"})
-                       Ui.CallPrivate(Game, "GetHandScores")
+                       Dim Game = Scored(Players.North, 3, 10, 95, "O.K", "New Game", "Not Wanted")
                        Assert.Equal("Round 1", Game.LblRndNum.Text)
                        Assert.Equal("North", String.Join(",", Game.North.Items.Cast(Of Object)))
                    End Sub)
@@ -71,13 +66,7 @@ Public Class RuleTests
         Dim Won = Gin_Rummy_Net.My.Settings.GWS
         Try
             Ui.Run(Sub()
-                       Dim Game = Ui.NewTable()
-                       Game.NewGameToolStripMenuItem.PerformClick()
-                       Ui.Arrange(Game, {C(Suits.Diamonds, 3)}, {C(Suits.Clubs, 10)}, C(Suits.Spades, 13))
-                       CType(Ui.Field(Game, "Scores"), Integer())(Players.South) = 95
-                       CType(Ui.Field(Game, "Knocked"), Boolean())(Players.South) = True
-                       Ui.Answers.AddRange({"O.K", "Exit Game", "Exit"})
-                       Ui.CallPrivate(Game, "GetHandScores")
+                       Dim Game = Scored(Players.South, 10, 3, 95, "O.K", "Exit Game", "Exit")
                        Assert.False(Ui.Field(Game, "GameStarted"))
                    End Sub)
             Assert.Equal(Won + 1, Gin_Rummy_Net.My.Settings.GWS)
