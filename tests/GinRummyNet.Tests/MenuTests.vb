@@ -166,7 +166,7 @@ Public Class MenuTests
 
     ''' <summary>Waits for the window xdotool's search names, then sends it keys as a player would.</summary>
     Private Shared Sub Keys(ByVal Search As String)
-        Using Xdotool = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", "search --sync " & Search) With {.UseShellExecute = False, .RedirectStandardError = True})
+        Using Xdotool = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", "search --sync --onlyvisible " & Search) With {.UseShellExecute = False, .RedirectStandardError = True})
             Assert.True(Xdotool.WaitForExit(20000))
         End Using
     End Sub
