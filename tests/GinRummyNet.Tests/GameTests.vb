@@ -13,13 +13,6 @@ Public Class GameTests
         Return Ui.C(Suit, Value)
     End Function
 
-    Private Shared Function Dealt(Optional ByVal SouthCards() As Integer = Nothing, Optional ByVal NorthCards() As Integer = Nothing, Optional ByVal Upcard As Integer = 0) As Table
-        Dim Game = Ui.NewTable()
-        Game.NewGameToolStripMenuItem.PerformClick()
-        If SouthCards IsNot Nothing Then Ui.Arrange(Game, SouthCards, NorthCards, Upcard)
-        Return Game
-    End Function
-
     Private Shared Function Items(ByVal List As ListBox) As String
         Return String.Join(",", List.Items.Cast(Of Object))
     End Function
@@ -27,7 +20,7 @@ Public Class GameTests
     <Fact>
     Public Sub NewGameDealsAHandAndAsksFirstDuringAGame()
         Ui.Run(Sub()
-                   Dim Game = Dealt()
+                   Dim Game = Ui.Dealt()
                    Assert.Equal("Round 1", Game.LblRndNum.Text)
                    Assert.Equal({10, 10, 1, 31}, {Ui.Held(Where.SouthPos).Length, Ui.Held(Where.NorthPos).Length, Ui.Held(Where.Discard).Length, Ui.Held(Where.Deck).Length})
                    Assert.Equal(31, Ui.Field(Game, "NumStock"))
@@ -48,7 +41,7 @@ Public Class GameTests
     Public Sub SouthDrawsFromTheDiscardPileAndLaterFromTheStock()
         Ui.Run(Sub()
                    Dim Upcard = C(Suits.Clubs, 12)
-                   Dim Game = Dealt(SouthJunk, NorthJunk, Upcard)
+                   Dim Game = Ui.Dealt(SouthJunk, NorthJunk, Upcard)
                    Ui.ClickCard(SouthJunk(0), MouseButtons.Left)
                    Assert.EndsWith("you must take Stock or Discard card first.", Game.TSLbl.Text)
                    Ui.ClickCard(Upcard, MouseButtons.Left)
@@ -71,7 +64,7 @@ Public Class GameTests
         Ui.Run(Sub()
                    ' North holds the two of clubs, so it wants the three.
                    Dim Upcard = C(Suits.Clubs, 3)
-                   Dim Game = Dealt(SouthJunk, NorthJunk, Upcard)
+                   Dim Game = Ui.Dealt(SouthJunk, NorthJunk, Upcard)
                    Ui.Answers.Add("Right")
                    Ui.ClickCard(Ui.Held(Where.Deck)(0), MouseButtons.Left)
                    Assert.Equal(Where.NorthPos, Cards(Upcard).Position)
@@ -86,7 +79,7 @@ Public Class GameTests
     Public Sub SouthDiscardsWithARightClickButNotTheCardJustTaken()
         Ui.Run(Sub()
                    Dim Upcard = C(Suits.Clubs, 12)
-                   Dim Game = Dealt(SouthJunk, NorthJunk, Upcard)
+                   Dim Game = Ui.Dealt(SouthJunk, NorthJunk, Upcard)
                    Ui.ClickCard(Upcard, MouseButtons.Left)
                    Ui.Answers.Add("Right")
                    Ui.ClickCard(Upcard, MouseButtons.Right)
@@ -103,7 +96,7 @@ Public Class GameTests
     <Fact>
     Public Sub SortSameAndSortSuitsLayTheHandOut()
         Ui.Run(Sub()
-                   Dim Game = Dealt(SouthJunk, NorthJunk, C(Suits.Clubs, 12))
+                   Dim Game = Ui.Dealt(SouthJunk, NorthJunk, C(Suits.Clubs, 12))
                    Game.CmdSortSame.PerformClick()
                    Dim ByPlace = SouthJunk.OrderBy(Function(i) Cds(i).Left).ToArray()
                    Assert.Equal(SouthJunk.OrderBy(Function(i) Cards(i).Value).Select(Function(i) Cards(i).Value), ByPlace.Select(Function(i) Cards(i).Value))
@@ -120,7 +113,7 @@ Public Class GameTests
     Private Shared Sub Meld(ByVal Game As Table, ByVal Label As Label, ParamArray Indexes() As Integer)
         For Each i In Indexes
             Ui.ClickCard(i, MouseButtons.Left)
-            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Label, {EventArgs.Empty})
+            Ui.Click(Label, EventArgs.Empty)
         Next
     End Sub
 
@@ -128,7 +121,7 @@ Public Class GameTests
     Public Sub SouthKnocksMeldsAndIsScoredOnce()
         Ui.Run(Sub()
                    ' The king of clubs is not wanted by North, so South draws from the stock.
-                   Dim Game = Dealt(SouthMelds, NorthFits, C(Suits.Clubs, 13))
+                   Dim Game = Ui.Dealt(SouthMelds, NorthFits, C(Suits.Clubs, 13))
                    Ui.ClickCard(Ui.Held(Where.Deck)(0), MouseButtons.Left)
                    Dim Drawn = Ui.Held(Where.SouthPos).Except(SouthMelds).Single()
                    Game.CmdKnock.PerformClick()
@@ -151,7 +144,7 @@ Public Class GameTests
     <Fact>
     Public Sub SouthsMeldsTakeOnlyCardsThatFitAndComeBackWhenTooMuchIsLeft()
         Ui.Run(Sub()
-                   Dim Game = Dealt(SouthMelds, NorthFits, C(Suits.Clubs, 13))
+                   Dim Game = Ui.Dealt(SouthMelds, NorthFits, C(Suits.Clubs, 13))
                    Ui.ClickCard(C(Suits.Clubs, 13), MouseButtons.Left)
                    Game.CmdKnock.PerformClick()
                    ' The ace of diamonds fits neither the 7 nor the spade run.
@@ -187,7 +180,7 @@ Public Class GameTests
     <Fact>
     Public Sub NorthTakesTheDiscardKnocksAndSouthLaysOff()
         Ui.Run(Sub()
-                   Dim Game = Dealt(SouthLaysOff, NorthMelds, C(Suits.Spades, 9))
+                   Dim Game = Ui.Dealt(SouthLaysOff, NorthMelds, C(Suits.Spades, 9))
                    Ui.ClickCard(C(Suits.Spades, 9), MouseButtons.Left)
                    Ui.Answers.AddRange({"Right", "Right", "O.K", "Exit"})
                    ' North takes the 2 of spades beside its ace, throws the ace and knocks with 2.
@@ -207,7 +200,7 @@ Public Class GameTests
     <Fact>
     Public Sub AHandWithTwoCardsLeftInTheStockIsDealtAgain()
         Ui.Run(Sub()
-                   Dim Game = Dealt(SouthJunk, NorthJunk, C(Suits.Clubs, 13))
+                   Dim Game = Ui.Dealt(SouthJunk, NorthJunk, C(Suits.Clubs, 13))
                    ' Leave three cards in the stock: the rest lie on the discard pile.
                    For Each i In Ui.Held(Where.Deck).Skip(3)
                        Cards(i).Position = Where.Discard

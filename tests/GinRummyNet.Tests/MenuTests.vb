@@ -143,8 +143,7 @@ Public Class MenuTests
     <Fact>
     Public Sub ExitAsksDuringAGameAndCtrlXClosesTheProgram()
         Ui.Run(Sub()
-                   Dim Game = Ui.NewTable()
-                   Game.NewGameToolStripMenuItem.PerformClick()
+                   Dim Game = Ui.Dealt()
                    Ui.Answers.Add("No")
                    Game.ExitToolStripMenuItem.PerformClick()
                    Assert.True(Game.Visible)

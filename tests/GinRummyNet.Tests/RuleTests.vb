@@ -13,9 +13,7 @@ Public Class RuleTests
     ''' the knocker its score so far, marks the knock and scores the hand.
     ''' </summary>
     Private Shared Function Scored(ByVal Knocker As Players, ByVal NorthDead As Integer, ByVal SouthDead As Integer, ByVal KnockerScore As Integer, ParamArray Answers() As String) As Table
-        Dim Game = Ui.NewTable()
-        Game.NewGameToolStripMenuItem.PerformClick()
-        Ui.Arrange(Game, If(SouthDead > 0, {C(Suits.Diamonds, SouthDead)}, {}), If(NorthDead > 0, {C(Suits.Clubs, NorthDead)}, {}), C(Suits.Spades, 13))
+        Dim Game = Ui.Dealt(If(SouthDead > 0, {C(Suits.Diamonds, SouthDead)}, {}), If(NorthDead > 0, {C(Suits.Clubs, NorthDead)}, {}), C(Suits.Spades, 13))
         CType(Ui.Field(Game, "Scores"), Integer())(Knocker) = KnockerScore
         CType(Ui.Field(Game, "Knocked"), Boolean())(Knocker) = True
         Ui.Answers.AddRange(Answers)
@@ -80,8 +78,7 @@ Public Class RuleTests
     <Fact>
     Public Sub NorthWantsTheDiscardBesideASuitCardOrMatchingAPair()
         Ui.Run(Sub()
-                   Dim Game = Ui.NewTable()
-                   Game.NewGameToolStripMenuItem.PerformClick()
+                   Dim Game = Ui.Dealt()
                    Dim North = {C(Suits.Clubs, 2), C(Suits.Spades, 8), C(Suits.Hearts, 8), C(Suits.Diamonds, 13)}
                    For Each Discard In {C(Suits.Clubs, 3), C(Suits.Diamonds, 8), C(Suits.Spades, 3)}
                        Ui.Arrange(Game, {}, North, Discard)
@@ -94,8 +91,7 @@ Public Class RuleTests
     <Fact>
     Public Sub NorthKeepsRunsAndPrialsAndThrowsItsHighestFreeCardWithoutKnockingOverTen()
         Ui.Run(Sub()
-                   Dim Game = Ui.NewTable()
-                   Game.NewGameToolStripMenuItem.PerformClick()
+                   Dim Game = Ui.Dealt()
                    ' A run of clubs, three 9s, and K, Q (just taken), 4, 2 and A free: 19 left after the K.
                    Dim Taken = C(Suits.Hearts, 12)
                    Ui.Arrange(Game, {}, {C(Suits.Clubs, 5), C(Suits.Clubs, 6), C(Suits.Clubs, 7), C(Suits.Diamonds, 9), C(Suits.Hearts, 9), C(Suits.Spades, 9), C(Suits.Diamonds, 13), Taken, C(Suits.Hearts, 4), C(Suits.Diamonds, 2), C(Suits.Spades, 1)}, C(Suits.Clubs, 13))
@@ -111,8 +107,7 @@ Public Class RuleTests
     <Fact>
     Public Sub CardsAreLaidOffAtBothEndsOfARun()
         Ui.Run(Sub()
-                   Dim Game = Ui.NewTable()
-                   Game.NewGameToolStripMenuItem.PerformClick()
+                   Dim Game = Ui.Dealt()
                    ' North lays 5, 6, 7 of hearts; South's 4 and then 8 of hearts go onto them.
                    Ui.Arrange(Game, {C(Suits.Hearts, 4), C(Suits.Hearts, 8), C(Suits.Spades, 13)}, {C(Suits.Hearts, 5), C(Suits.Hearts, 6), C(Suits.Hearts, 7), C(Suits.Clubs, 2)}, C(Suits.Spades, 1))
                    Ui.Answers.AddRange({"Right", "O.K", "Exit"})

@@ -72,7 +72,12 @@ Friend Class Ui
 
     ''' <summary>Clicks a card as the mouse does, with the left or the right button.</summary>
     Public Shared Sub ClickCard(ByVal Index As Integer, ByVal Button As MouseButtons)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Cds(Index), {New MouseEventArgs(Button, 1, 0, 0, 0)})
+        Click(Cds(Index), New MouseEventArgs(Button, 1, 0, 0, 0))
+    End Sub
+
+    ''' <summary>Raises a control's Click as the mouse does.</summary>
+    Public Shared Sub Click(ByVal Target As Control, ByVal Args As EventArgs)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, {Args})
     End Sub
 
     ''' <summary>The table as the program makes it, shown, with the Register dialog answered.</summary>
@@ -80,6 +85,14 @@ Friend Class Ui
         Answers.Add("OK")
         Dim Game As Table = Gin_Rummy_Net.My.MyProject.Forms.Table
         Game.Show()
+        Return Game
+    End Function
+
+    ''' <summary>A new table with a hand dealt, then laid out as Arrange lays it when cards are given.</summary>
+    Public Shared Function Dealt(Optional ByVal SouthCards() As Integer = Nothing, Optional ByVal NorthCards() As Integer = Nothing, Optional ByVal Upcard As Integer = 0) As Table
+        Dim Game = NewTable()
+        Game.NewGameToolStripMenuItem.PerformClick()
+        If SouthCards IsNot Nothing Then Arrange(Game, SouthCards, NorthCards, Upcard)
         Return Game
     End Function
 
