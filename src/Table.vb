@@ -893,6 +893,13 @@ Public Class Table
                 Exit For
             End If
         Next
+        ' With no free card but the one just taken, North throws a card of a four of a kind or the
+        ' top card of a run of four or more, which leaves its other ten cards in melds.
+        For i = 1 To 52
+            If High = 0 And Cards(i).Position = Where.NorthPos And i <> DiscardTaken(Players.North) Then
+                If Fours(Cards(i).Value) Or (i > 3 AndAlso Cards(i).TempReserveRun AndAlso Cards(i - 3).TempReserveRun AndAlso Cards(i - 3).Suit = Cards(i).Suit AndAlso CheckNextInRun(Players.North, Cards(i).Value, Cards(i).Suit) = 0) Then High = i
+            End If
+        Next
         For i = 1 To 52
             If Cards(i).Position = Where.NorthPos Then
                 If Cards(i).TempReserveRun = False And Cards(i).TempReserveSet = False And Cards(i).CardNumber <> High Then
@@ -1764,14 +1771,15 @@ Public Class Table
     End Sub
     Private Sub CheckingThirdCard(ByVal MeldsIndex As Integer, ByVal Index As Integer)
         ' The third card finishes the meld: the same value for a set, or the index next to either
-        ' end for a run.
+        ' end for a run in the run's suit, so that, as in CheckCanAddToMeld, the King of diamonds
+        ' at 13 and the Ace of clubs at 14 do not join.
         If Melds(MeldsIndex).SameKind = True Then
             If Cards(Index).Value = Cards(Melds(MeldsIndex).TopCard).Value Then
                 MakingMeld(MeldsIndex, Index, 3)
                 Exit Sub
             End If
         End If
-        If Melds(MeldsIndex).Suits = True Then
+        If Melds(MeldsIndex).Suits = True And Cards(Index).Suit = Cards(Melds(MeldsIndex).TopCard).Suit Then
             If Index = Melds(MeldsIndex).TopCard - 1 Or Index = Melds(MeldsIndex).BottomCard + 1 Then
                 MakingMeld(MeldsIndex, Index, 3)
                 Exit Sub

@@ -172,6 +172,21 @@ Public Class GameTests
         Assert.Equal({"Try Again", "Unfinished Meld", "Card Not Meld Here", "Cards in hand value over 10."}, Ui.Seen.Skip(1).Select(Function(s) s.Split(":"c)(0)))
     End Sub
 
+    <Fact>
+    Public Sub ARunsThirdCardMustBeOfItsSuit()
+        Ui.Run(Sub()
+                   ' Q and K of diamonds, then the ace of clubs, whose index follows the king's.
+                   Dim Game = Ui.Dealt({C(Suits.Diamonds, 12), C(Suits.Diamonds, 13), C(Suits.Clubs, 1)}.Concat(SouthJunk.Take(7)).ToArray(), NorthJunk, C(Suits.Clubs, 13))
+                   Ui.ClickCard(C(Suits.Clubs, 13), MouseButtons.Left)
+                   Game.CmdKnock.PerformClick()
+                   Ui.Answers.Add("Carry On!")
+                   Meld(Game, Game.LblMeld1, C(Suits.Diamonds, 12), C(Suits.Diamonds, 13), C(Suits.Clubs, 1))
+                   Assert.Equal(Where.SouthPos, Cards(C(Suits.Clubs, 1)).Position)
+                   Assert.False(Melds(1).Finished)
+               End Sub)
+        Assert.StartsWith("Card will not meld here.", Ui.Seen.Last())
+    End Sub
+
     ' North: 5, 6, 7 of clubs; Q of diamonds, clubs and hearts; 2, 3, 4 of hearts; A of spades.
     Shared ReadOnly NorthMelds() As Integer = {C(Suits.Clubs, 5), C(Suits.Clubs, 6), C(Suits.Clubs, 7), C(Suits.Diamonds, 12), C(Suits.Clubs, 12), C(Suits.Hearts, 12), C(Suits.Hearts, 2), C(Suits.Hearts, 3), C(Suits.Hearts, 4), C(Suits.Spades, 1)}
     ' South: 2 of spades to throw, 8 of clubs and Q of spades to lay off, 66 of deadwood besides.
@@ -195,6 +210,23 @@ Public Class GameTests
                    Assert.Equal("73", Items(Game.TotN))
                End Sub)
         Assert.Equal({"North is Knocking", "Cards will be layed off.", "North wins hand 1", "Play next hand or Exit"}, Ui.Seen.Skip(1).Select(Function(s) s.Split(":"c)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub NorthWithAllElevenCardsInMeldsThrowsTheTopOfARunAndGoesGin()
+        Ui.Run(Sub()
+                   ' North: 2, 3, 4 of clubs; three 5s; 7, 8, 10 and J of spades. South throws the 9 of spades.
+                   Dim North = {C(Suits.Clubs, 2), C(Suits.Clubs, 3), C(Suits.Clubs, 4), C(Suits.Hearts, 5), C(Suits.Diamonds, 5), C(Suits.Spades, 5), C(Suits.Spades, 7), C(Suits.Spades, 8), C(Suits.Spades, 10), C(Suits.Spades, 11)}
+                   Dim Game = Ui.Dealt({C(Suits.Spades, 9), C(Suits.Hearts, 13), C(Suits.Diamonds, 12)}.Concat(SouthJunk.Take(7)).ToArray(), North, C(Suits.Clubs, 13))
+                   Ui.ClickCard(C(Suits.Clubs, 13), MouseButtons.Left)
+                   Ui.Answers.AddRange({"Right", "Right", "O.K", "Exit"})
+                   Ui.ClickCard(C(Suits.Spades, 9), MouseButtons.Right)
+                   Assert.Equal(Where.Discard, Cards(C(Suits.Spades, 11)).Position)
+                   Assert.Empty(Ui.Held(Where.NorthPos))
+                   ' Gin: 25 and South's 13 + 12 + 1 + 3 + 6 + 8 + 5 + 9 + 2 + 13.
+                   Assert.Equal("North,97", Items(Game.North))
+               End Sub)
+        Assert.Equal({"North is Knocking", "No Cards may be layed off.", "North wins hand 1", "Play next hand or Exit"}, Ui.Seen.Skip(1).Select(Function(s) s.Split(":"c)(0)))
     End Sub
 
     <Fact>
