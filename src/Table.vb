@@ -894,10 +894,12 @@ Public Class Table
             End If
         Next
         ' With no free card but the one just taken, North throws a card of a four of a kind or the
-        ' top card of a run of four or more, which leaves its other ten cards in melds.
-        For i = 1 To 52
+        ' top or bottom card of a run of four or more, which leaves its other ten cards in melds.
+        ' The scan runs down, so a run's top card goes before its bottom card.
+        For i = 52 To 1 Step -1
             If High = 0 And Cards(i).Position = Where.NorthPos And i <> DiscardTaken(Players.North) Then
-                If Fours(Cards(i).Value) Or (i > 3 AndAlso Cards(i).TempReserveRun AndAlso Cards(i - 3).TempReserveRun AndAlso Cards(i - 3).Suit = Cards(i).Suit AndAlso CheckNextInRun(Players.North, Cards(i).Value, Cards(i).Suit) = 0) Then High = i
+                If Fours(Cards(i).Value) Or (i > 3 AndAlso Cards(i).TempReserveRun AndAlso Cards(i - 3).TempReserveRun AndAlso Cards(i - 3).Suit = Cards(i).Suit AndAlso CheckNextInRun(Players.North, Cards(i).Value, Cards(i).Suit) = 0) Or
+                    (i < 50 AndAlso Cards(i).TempReserveRun AndAlso Cards(i + 3).TempReserveRun AndAlso Cards(i + 3).Suit = Cards(i).Suit AndAlso (Cards(i).Value = 1 OrElse Cards(i - 1).Position <> Where.NorthPos)) Then High = i
             End If
         Next
         For i = 1 To 52

@@ -213,20 +213,29 @@ Public Class GameTests
     End Sub
 
     <Fact>
-    Public Sub NorthWithAllElevenCardsInMeldsThrowsTheTopOfARunAndGoesGin()
-        Ui.Run(Sub()
-                   ' North: 2, 3, 4 of clubs; three 5s; 7, 8, 10 and J of spades. South throws the 9 of spades.
-                   Dim North = {C(Suits.Clubs, 2), C(Suits.Clubs, 3), C(Suits.Clubs, 4), C(Suits.Hearts, 5), C(Suits.Diamonds, 5), C(Suits.Spades, 5), C(Suits.Spades, 7), C(Suits.Spades, 8), C(Suits.Spades, 10), C(Suits.Spades, 11)}
-                   Dim Game = Ui.Dealt({C(Suits.Spades, 9), C(Suits.Hearts, 13), C(Suits.Diamonds, 12)}.Concat(SouthJunk.Take(7)).ToArray(), North, C(Suits.Clubs, 13))
-                   Ui.ClickCard(C(Suits.Clubs, 13), MouseButtons.Left)
-                   Ui.Answers.AddRange({"Right", "Right", "O.K", "Exit"})
-                   Ui.ClickCard(C(Suits.Spades, 9), MouseButtons.Right)
-                   Assert.Equal(Where.Discard, Cards(C(Suits.Spades, 11)).Position)
-                   Assert.Empty(Ui.Held(Where.NorthPos))
-                   ' Gin: 25 and South's 13 + 12 + 1 + 3 + 6 + 8 + 5 + 9 + 2 + 13.
-                   Assert.Equal("North,97", Items(Game.North))
-               End Sub)
-        Assert.Equal({"North is Knocking", "No Cards may be layed off.", "North wins hand 1", "Play next hand or Exit"}, Ui.Seen.Skip(1).Select(Function(s) s.Split(":"c)(0)))
+    Public Sub NorthWithAllElevenCardsInMeldsThrowsTheTopOrBottomOfARunAndGoesGin()
+        ' North's ten cards, the card South throws for North to take, the card North throws and the
+        ' score: Gin's 25 and South's deadwood.
+        Dim Cases = {
+            ({C(Suits.Clubs, 2), C(Suits.Clubs, 3), C(Suits.Clubs, 4), C(Suits.Hearts, 5), C(Suits.Diamonds, 5), C(Suits.Spades, 5), C(Suits.Spades, 7), C(Suits.Spades, 8), C(Suits.Spades, 10), C(Suits.Spades, 11)},
+             C(Suits.Spades, 9), C(Suits.Spades, 11), "North,97"),
+            ({C(Suits.Spades, 3), C(Suits.Spades, 4), C(Suits.Spades, 5), C(Suits.Spades, 6), C(Suits.Hearts, 8), C(Suits.Diamonds, 8), C(Suits.Clubs, 8), C(Suits.Clubs, 10), C(Suits.Diamonds, 10), C(Suits.Hearts, 10)},
+             C(Suits.Spades, 7), C(Suits.Spades, 3), "North,96")}
+        ' 1. The 9 of spades fills 7 to J of spades, so North throws the J. South: 13 + 12 + 1 + 3 + 6 + 8 + 5 + 9 + 2 + 13.
+        ' 2. The 7 of spades is the new top of 3 to 7 of spades, so North throws the 3. South: 13 + 12 + 1 + 3 + 6 + 5 + 9 + 2 + 7 + 13.
+        For Each Hand In Cases
+            Ui.Run(Sub()
+                       Dim South = {Hand.Item2, C(Suits.Hearts, 13), C(Suits.Diamonds, 12)}.Concat(SouthJunk.Except(Hand.Item1).Take(7)).ToArray()
+                       Dim Game = Ui.Dealt(South, Hand.Item1, C(Suits.Clubs, 13))
+                       Ui.ClickCard(C(Suits.Clubs, 13), MouseButtons.Left)
+                       Ui.Answers.AddRange({"Right", "Right", "O.K", "Exit"})
+                       Ui.ClickCard(Hand.Item2, MouseButtons.Right)
+                       Assert.Equal(Where.Discard, Cards(Hand.Item3).Position)
+                       Assert.Empty(Ui.Held(Where.NorthPos))
+                       Assert.Equal(Hand.Item4, Items(Game.North))
+                   End Sub)
+            Assert.Equal({"North is Knocking", "No Cards may be layed off.", "North wins hand 1", "Play next hand or Exit"}, Ui.Seen.Skip(1).Select(Function(s) s.Split(":"c)(0)))
+        Next
     End Sub
 
     <Fact>
