@@ -1,6 +1,8 @@
 Public Class OptionsForm
 
   Private Sub OptionsOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionsOK.Click
+' Settings kept by an earlier version are brought in first, so that the choices below are saved over them.
+My.Settings.Upgrade()
 My.Settings.Sname = PlayerNameTxtBox.Text
 My.Settings.Nname = PartnerNameTxtBox.Text
 My.Settings.Save()
@@ -38,7 +40,6 @@ ModMessagMsgBox.Result = ModMessagMsgBox.MBox(My.Settings.Sname & " your game wi
 End If
 
 My.Settings.Save()
-My.Settings.Upgrade()
 Me.Close
 End Sub
 

@@ -41,6 +41,7 @@ Public Class Table
            New Point(0, 0), New Point(Me.Width, 23), _
            Color.BurlyWood, Color.DarkGoldenrod)
         g.FillRectangle(linearbrush, Me.ClientRectangle)
+        linearbrush.Dispose()
         ' The dark green area is the table where melds are laid; the meld labels run along its top
         ' edge at y 114.
         e.Graphics.FillRectangle(Brushes.DarkGreen, 110, 120, 324, 300)
@@ -308,9 +309,19 @@ Public Class Table
     'Checking that when player knocks the deadwood is less than 11
     Private Function CheckNumInHand(ByVal CardToDiscardGinVal As Integer) As Boolean
         ' Sums South's hand values and subtracts the card about to be discarded. A hand of 3, 4
-        ' and 9 with the 9 discarded leaves 7, which passes. On failure every meld is taken back.
+        ' and 9 with the 9 discarded leaves 7, which passes. A meld left with fewer than three cards
+        ' fails first, as its cards are no meld. On failure every meld is taken back.
         Dim TenAndUnder As Integer
         CheckNumInHand = False
+        For i = 1 To 6
+            If Melds(i).Started = True Then
+                If Melds(i).Finished = False Then
+                    Result = MBox("You have an unfinished Meld.Cards will be returned to your hand. Either Knock to try again or Discard a card.", "O.K", "", "", 2, "Cards in hand value over 10.")
+                    TakeBackP()
+                    Exit Function
+                End If
+            End If
+        Next
         For i = 1 To 52
             If Cards(i).Position = Where.SouthPos Then TenAndUnder = TenAndUnder + Cards(i).Value
         Next
@@ -319,14 +330,6 @@ Public Class Table
         Else
             Result = MBox(My.Settings.Sname & " you have cards left to a value bigger than 10. Cards will be returned to your hand. Either Knock to try again or Discard a card.", "O.K", "", "", 2, "Cards in hand value over 10.")
             TakeBackP()
-            For i = 1 To 6
-                If Melds(i).Started = True Then
-                    If Melds(i).Finished = False Then
-                        Result = MBox("You have an unfinished Meld.Cards will be returned to your hand. Either Knock to try again or Discard a card.", "O.K", "", "", 2, "Cards in hand value over 10.")
-                        TakeBackP()
-                    End If
-                End If
-            Next
         End If
     End Function
     'The main part of card routine

@@ -168,8 +168,18 @@ Public Class GameTests
                    Ui.ClickCard(C(Suits.Diamonds, 1), MouseButtons.Right)
                    Assert.Equal(11, Ui.Held(Where.SouthPos).Length)
                    Assert.False(CType(Ui.Field(Game, "Knocked"), Boolean())(Players.South))
+                   ' With all else melded and the K of clubs alone in a fourth meld, the cards come back too.
+                   Game.CmdKnock.PerformClick()
+                   Meld(Game, Game.LblMeld1, SouthMelds(0), SouthMelds(1), SouthMelds(2))
+                   Meld(Game, Game.LblMeld2, SouthMelds(3), SouthMelds(4), SouthMelds(5))
+                   Meld(Game, Game.LblMeld3, SouthMelds(6), SouthMelds(7), SouthMelds(8))
+                   Meld(Game, Game.LblMeld4, C(Suits.Clubs, 13))
+                   Ui.Answers.Add("O.K")
+                   Ui.ClickCard(C(Suits.Diamonds, 1), MouseButtons.Right)
+                   Assert.Equal(11, Ui.Held(Where.SouthPos).Length)
                End Sub)
-        Assert.Equal({"Try Again", "Unfinished Meld", "Card Not Meld Here", "Cards in hand value over 10."}, Ui.Seen.Skip(1).Select(Function(s) s.Split(":"c)(0)))
+        Assert.Equal({"Try Again", "Unfinished Meld", "Card Not Meld Here", "Cards in hand value over 10.", "Cards in hand value over 10."}, Ui.Seen.Skip(1).Select(Function(s) s.Split(":"c)(0)))
+        Assert.Contains("You have an unfinished Meld", Ui.Seen.Last())
     End Sub
 
     <Fact>
