@@ -338,14 +338,12 @@ Public Class Table
         ' left click. After that a right click discards, and after a knock a left click lifts a
         ' card to be placed with a meld label.
         Dim i As Short
-        Dim j As Integer
         If GameStarted = False Then
             'Do nothing
         Else
             ' Clicks count only on South's turn. They are ignored on North's cards, on melded
             ' cards, after North has knocked, and after South has discarded this turn.
             If PlayerTurn = False Then Exit Sub
-            i = 0
             i = sender.Tag
             'Checking not working on cards by clicking when it should not
             If Cards(i).Position = Where.NorthPos Then Exit Sub
@@ -445,24 +443,16 @@ Public Class Table
     'Dealing cards
     'New sets of cards
     Private Function GetSingleCard() As Integer
-        Dim CardNum As Boolean
-        Dim RndNum As Integer = 0
-        Dim Deck() As Integer
-        CardNum = False
+        Dim RndNum As Integer
         Dim RNG As New Random
-        Dim Seed As Integer
-        ReDim Deck(52)
         ' Draws random indexes until one is still in the deck. The loop is left only through Exit
         ' Do, so the stock must hold at least one card when this is called.
         Do
             Randomize()
-            ' The upper bound of Random.Next is exclusive, so Seed runs from 1 to 52.
-            Seed = RNG.Next(1, 53)
-            If Cards(Seed).Position = Where.Deck Then
-                RndNum = Seed
-                Exit Do
-            End If
-        Loop Until CardNum = True
+            ' The upper bound of Random.Next is exclusive, so RndNum runs from 1 to 52.
+            RndNum = RNG.Next(1, 53)
+            If Cards(RndNum).Position = Where.Deck Then Exit Do
+        Loop
         GetSingleCard = RndNum
     End Function
     Private Sub DealNorth()
@@ -539,7 +529,7 @@ Public Class Table
             Next i
         Else
             SortSuits = False
-            For m = 1 To 13
+            For m = Numbers.Ace To Numbers.King
                 For n = 1 To 52
                     If Cards(n).Position = Where.SouthPos Then
                         If Cards(n).Value = m Then
@@ -826,7 +816,6 @@ Public Class Table
         Dim j As Integer
         Dim High As Integer
         Dim Highest As Integer
-        Dim Lowest As Integer
         Dim Temp As Integer
         Dim ShortMeld() As Integer
         Dim NumShort As Integer
@@ -902,7 +891,7 @@ Public Class Table
         For i = 52 To 1 Step -1
             If High = 0 And Cards(i).Position = Where.NorthPos And i <> DiscardTaken(Players.North) Then
                 If Fours(Cards(i).Value) Or (i > 3 AndAlso Cards(i).TempReserveRun AndAlso Cards(i - 3).TempReserveRun AndAlso Cards(i - 3).Suit = Cards(i).Suit AndAlso CheckNextInRun(Players.North, Cards(i).Value, Cards(i).Suit) = 0) Or
-                    (i < 50 AndAlso Cards(i).TempReserveRun AndAlso Cards(i + 3).TempReserveRun AndAlso Cards(i + 3).Suit = Cards(i).Suit AndAlso (Cards(i).Value = 1 OrElse Cards(i - 1).Position <> Where.NorthPos)) Then High = i
+                    (i < 50 AndAlso Cards(i).TempReserveRun AndAlso Cards(i + 3).TempReserveRun AndAlso Cards(i + 3).Suit = Cards(i).Suit AndAlso (Cards(i).Value = Numbers.Ace OrElse Cards(i - 1).Position <> Where.NorthPos)) Then High = i
             End If
         Next
         For i = 1 To 52
@@ -927,7 +916,6 @@ Public Class Table
     ''' </summary>
     Private Sub CheckHandSets(ByVal WhichPlayer As Players)
         Dim k As Integer
-        Dim High As Integer
         For i = Numbers.Ace To Numbers.King
             Pair(i) = False
             Prial(i) = False
@@ -959,7 +947,6 @@ Public Class Table
         ' Draws meld MeldsIndex as a column under its label, each card 15 pixels below the last,
         ' starting at y 136. TopCard becomes the lowest index in the meld and BottomCard the highest,
         ' also after cards are laid off onto it. For a run these are its lowest and highest ranks.
-        Dim TheFirstCard As Integer
         Dim XPos As Integer
         Dim YPos As Integer
         YPos = 136
@@ -1008,7 +995,6 @@ Public Class Table
         Dim TheNext As Integer
         Dim ThirdCard As Integer
         Dim MeldNumber As Integer
-        Dim Lowest As Integer
         DelayMS = 0
         For i = 1 To 52
             If Cards(i).Position = WhichPlayer Then
@@ -1140,7 +1126,6 @@ Public Class Table
         ' Moves every card of WhichPlayer that fits an existing meld onto it. For a set the value
         ' must match. For a run the card must be in the same suit and one rank below TopCard or
         ' one rank above BottomCard.
-        Dim TheLength As Integer
         'For when it is set of the same kind at start
         For i = 1 To 6
             If Melds(i).SameKind = True Then
@@ -1490,16 +1475,10 @@ Public Class Table
             My.Settings.Save()
             Result = MBox(My.Settings.Nname & " won this game and including box scores and game won bonus has a total score of " & Scores(Players.North) + BoxScore(Players.North) + 100 & " your score including box scores is " & Scores(Players.South) + BoxScore(Players.South), "New Game", "Exit Game", "", 5, My.Settings.Nname & " wins the game.")
             GameStarted = False
-            ' These locals hide the TotN and TotS list boxes, so the list boxes are reached
-            ' through Me below.
-            Dim TotN As Object
-            Dim TotS As Object
-            TotN = Scores(Players.North) + BoxScore(Players.North) + 100
-            TotS = Scores(Players.South) + BoxScore(Players.South)
-            Me.TotS.Items.Clear()
-            Me.TotN.Items.Clear()
-            North.Items.Add(TotN)
-            South.Items.Add(TotS)
+            TotS.Items.Clear()
+            TotN.Items.Clear()
+            North.Items.Add(Scores(Players.North) + BoxScore(Players.North) + 100)
+            South.Items.Add(Scores(Players.South) + BoxScore(Players.South))
             HandWon = True
             ' Message 0 is taken as the first button, "New Game"; any other answer closes the
             ' application.
@@ -1511,13 +1490,9 @@ Public Class Table
                 Result = MBox(My.Settings.Sname & " You won this game and including your box scores and game won bonus have a total score of " & Scores(Players.South) + BoxScore(Players.South) + 100 & " " & My.Settings.Nname & " 's score including box scores is " & Scores(Players.North) + BoxScore(Players.North), "New Game", "Exit Game", "", 4, My.Settings.Sname & " wins the game.")
                 GameStarted = False
                 HandWon = True
-                Dim TotN As Object
-                Dim TotS As Object
-                TotS = Scores(Players.South) + BoxScore(Players.South) + 100
-                TotN = Scores(Players.North) + BoxScore(Players.North)
-                Me.TotS.Items.Clear()
-                South.Items.Add(TotS)
-                Me.TotN.Items.Clear()
+                TotS.Items.Clear()
+                South.Items.Add(Scores(Players.South) + BoxScore(Players.South) + 100)
+                TotN.Items.Clear()
                 If Message = 0 Then
                     DealCards()
                     Exit Sub
