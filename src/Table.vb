@@ -815,7 +815,7 @@ Public Class Table
     Private Sub GetDeadWoodCount()
         Dim j As Integer
         Dim High As Integer
-        Dim Highest As Integer
+        Dim DeadWoodLeft As Integer
         Dim Temp As Integer
         Dim ShortMeld() As Integer
         Dim NumShort As Integer
@@ -897,13 +897,13 @@ Public Class Table
         For i = 1 To 52
             If Cards(i).Position = Where.NorthPos Then
                 If Cards(i).TempReserveRun = False And Cards(i).TempReserveSet = False And Cards(i).CardNumber <> High Then
-                    Highest = Highest + Cards(i).Value
+                    DeadWoodLeft = DeadWoodLeft + Cards(i).Value
                 End If
             End If
         Next
         ' Worked example: unreserved values 2, 5 and 9 with the 9 as High leave 7, so North knocks
         ' and discards the 9. With 4, 8 and 9 they leave 12, so North only discards.
-        If Highest <= 10 Then
+        If DeadWoodLeft <= 10 Then
             ActivateKnockedGeorge(High)
         Else
             MoveCardToDiscard(High, Players.North)
