@@ -311,7 +311,7 @@ Public Class Table
         ' Sums South's hand values and subtracts the card about to be discarded. A hand of 3, 4
         ' and 9 with the 9 discarded leaves 7, which passes. A meld left with fewer than three cards
         ' fails first, as its cards are no meld. On failure every meld is taken back.
-        Dim TenAndUnder As Integer
+        Dim HandTotal As Integer
         CheckNumInHand = False
         For i = 1 To 6
             If Melds(i).Started = True Then
@@ -323,9 +323,9 @@ Public Class Table
             End If
         Next
         For i = 1 To 52
-            If Cards(i).Position = Where.SouthPos Then TenAndUnder = TenAndUnder + Cards(i).Value
+            If Cards(i).Position = Where.SouthPos Then HandTotal = HandTotal + Cards(i).Value
         Next
-        If (TenAndUnder - CardToDiscardGinVal) <= 10 Then
+        If (HandTotal - CardToDiscardGinVal) <= 10 Then
             CheckNumInHand = True
         Else
             Result = MBox(My.Settings.Sname & " you have cards left to a value bigger than 10. Cards will be returned to your hand. Either Knock to try again or Discard a card.", "O.K", "", "", 2, "Cards in hand value over 10.")
